@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 <Assembly: Xunit.CollectionBehavior(DisableTestParallelization:=True)>
 
 ' Runs the tests as the program runs Form1: on one UI thread (seen here: a Windows Forms timer

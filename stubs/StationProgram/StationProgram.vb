@@ -3,7 +3,6 @@
 ' and the arguments it got; as HRD it also reads HRDConnectSettings.xml from the folder that
 ' WakeupFT writes it to and reports the preset and the options it would act on. Its lines go to
 ' the file named by STUBS_LOG, or else to standard output.
-Imports System.Xml
 
 Module StationProgram
     Sub Main(args As String())
