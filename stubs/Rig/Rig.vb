@@ -1,8 +1,8 @@
 ' Stand-in for the transceiver (the rig) at the far end of the serial cable. It reads what
 ' WakeupFT sends from the given end of the pseudo-terminal pair, splits it into CAT commands at
 ' ";", keeps the rig's state (auto information, power), answers a bare "PS;" with the power
-' state as a rig does (and an unknown command with "?;"), and reports each command with the state that results, on the file named
-' by STUBS_LOG or else on standard output.
+' state as a rig does (and an unknown command with "?;"), and reports each command with the
+' state that results, on the file named by STUBS_LOG or else on standard output.
 Module Rig
     Dim AutoInformation As Boolean
     Dim PowerOn As Boolean
