@@ -40,9 +40,9 @@ Public Class Form1
         If RunSkypeCheckBox.Checked = True Then
             RunSkype()
         End If
-        ' Settings are saved before End because End stops the process at once and
-        ' Form1_FormClosing never runs.
-        My.Settings.Save()
+        ' Form1_FormClosing stores the port and speed and saves the settings; it is called here
+        ' because End stops the process at once and the form never closes.
+        Call Form1_FormClosing(Nothing, Nothing)
         If AutoCloseCheckBox.Checked = True Then
             End
         End If
@@ -50,7 +50,7 @@ Public Class Form1
 
     Private Sub PowerOffButton_Click(sender As System.Object, e As System.EventArgs) Handles PowerOffButton.Click
         Call PerformPowerOff()
-        My.Settings.Save()
+        Call Form1_FormClosing(Nothing, Nothing)
         ' With shutdown chosen the form is hidden and the countdown form takes over instead of
         ' closing.
         If PcShtDwnCheckBox.Checked = True Then
@@ -312,8 +312,7 @@ Public Class Form1
         End Try
     End Sub
     Private Sub Form1_FormClosing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Only reached through a normal close; every End path skips this, so those paths save
-        ' settings themselves.
+        ' Also called before each End and before the shutdown, which skip a normal close.
         My.Settings.ComPreset = ComPortListBox.SelectedIndex
         My.Settings.SpeedPreset = BaudRateListBox.SelectedIndex
         My.Settings.Save()
@@ -356,7 +355,9 @@ Public Class Form1
         'presetting com/speed port/rig
 
 
-        If Not (My.Settings.ComPreset = -1) Then
+        ' A saved port index beyond the ports found now (an adapter unplugged) is passed over for
+        ' HRD's preset port.
+        If Not (My.Settings.ComPreset = -1) And My.Settings.ComPreset < ComPortListBox.Items.Count Then
             ComPortListBox.SelectedIndex = My.Settings.ComPreset
         Else
             If ComPortListBox.Items.Contains(PortPreset) Then
@@ -429,13 +430,13 @@ Public Class Form1
             If RunHrdCheckBox.Checked = True Then
                 RunHrd()
             End If
-            My.Settings.Save()
+            Call Form1_FormClosing(Nothing, Nothing)
             If AutoCloseCheckBox.Checked = True Then
                 End
             End If
         ElseIf ClickedItem = "Power OFF Rig" Then
             Call PerformPowerOff()
-            My.Settings.Save()
+            Call Form1_FormClosing(Nothing, Nothing)
             If AutoCloseCheckBox.Checked = True Then
                 End
             End If
@@ -446,7 +447,7 @@ Public Class Form1
             Me.Visible = True
             IconifyCheckBox.Checked = False
         ElseIf ClickedItem = "Quit" Then
-            My.Settings.Save()
+            Call Form1_FormClosing(Nothing, Nothing)
             If PcShtDwnCheckBox.Checked = True Then
                 PowerDownSystem.Show()
                 PowerDownSystem.CountdownTimer.Enabled = True

@@ -9,6 +9,9 @@ Public Class ShutdownAndTrayTests
                        Dim log As New StubLog
                        form.PowerOffButton.PerformClick()
                        Assert.False(form.Visible)
+                       ' The chosen port and speed are kept, as the shutdown skips Form1's closing.
+                       Assert.Equal({form.ComPortListBox.SelectedIndex, form.BaudRateListBox.SelectedIndex},
+                                    {My.Settings.ComPreset, My.Settings.SpeedPreset})
                        Assert.True(My.Forms.PowerDownSystem.Visible)
                        Assert.DoesNotContain("ExitWindowsEx", log.Text())
                        Assert.True(WaitFor(Function() log.Text().Contains("ExitWindowsEx"), 12), log.Text())

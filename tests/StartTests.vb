@@ -4,6 +4,8 @@ Public Class StartTests
     Sub Form1LoadsTheDefaultsAndSaysWhenHrdIsMissing()
         OnUiThread(Sub()
                        Dim form As Form1 = Nothing
+                       ' A saved port index beyond the ports found now (an adapter unplugged) counts as none.
+                       My.Settings.ComPreset = 99
                        WithoutHrd(Sub() form = ShowForm1())
                        Assert.True(form.Visible)
                        Assert.Equal(My.Computer.Ports.SerialPortNames.OrderBy(Function(p) p),
