@@ -162,7 +162,6 @@ Public Class Form1
     End Sub
     Public Sub RunSkype()
         If SkypeInstalled = True Then
-            Dim startInfo1 As System.Diagnostics.ProcessStartInfo
             Dim SkypeProcess As New System.Diagnostics.Process
             SkypeProcess.StartInfo.FileName = SkypeProgramExe                     'Magic happens with name
             SkypeProcess.StartInfo.UseShellExecute = True
@@ -177,7 +176,6 @@ Public Class Form1
             ' Options are written before launch so the file on disk holds the current checkbox
             ' values when the program starts.
             Call SetHrdOptions()
-            Dim startInfo2 As System.Diagnostics.ProcessStartInfo
             Dim HrdProcess As New System.Diagnostics.Process
             HrdProcess.StartInfo.FileName = HrdProgramExe                     'Magic happens with name
             HrdProcess.StartInfo.UseShellExecute = True
@@ -190,7 +188,6 @@ Public Class Form1
         Try
             Dim FileDeString As New XmlDocument
             Dim ValueDeList As XmlNodeList
-            Dim ValueDeNode As XmlNode
             ' Edits the first element of each tag and saves over the same file before the process
             ' is started in RunHrd.
             FileDeString.Load(HrdApplicationData & "HRDConnectSettings.xml")
@@ -272,7 +269,6 @@ Public Class Form1
         Try
             Dim FileDeString As New XmlDocument
             Dim ValueList As XmlNodeList
-            Dim ActiveNode As XmlNode
             Dim StrVariable As String
             Dim ArrayStr() As String
             FileDeString.Load(HrdApplicationData & "HRDConnectSettings.xml")
@@ -507,7 +503,6 @@ Public Class Form1
         Dim tokLUID As LUID
         Dim RetVal As Int32
         Dim bufNeeded As Int32
-        Dim MyOS As PlatformID
 
         Select Case Environment.OSVersion.Platform
             ' On NT-family systems the process token must first have SeShutdownPrivilege enabled,
