@@ -186,49 +186,49 @@ Public Class Form1
     End Sub
     Public Sub SetHrdOptions()
         Try
-            Dim FileDeString As New XmlDocument
-            Dim ValueDeList As XmlNodeList
+            Dim SettingsXml As New XmlDocument
+            Dim ValueList As XmlNodeList
             ' Edits the first element of each tag and saves over the same file before the process
             ' is started in RunHrd.
-            FileDeString.Load(HrdApplicationData & "HRDConnectSettings.xml")
-            ValueDeList = FileDeString.GetElementsByTagName("AutoRotator")
+            SettingsXml.Load(HrdApplicationData & "HRDConnectSettings.xml")
+            ValueList = SettingsXml.GetElementsByTagName("AutoRotator")
             If HrdAutoRotator.Checked = True Then
-                ValueDeList(0).InnerText = "1"
+                ValueList(0).InnerText = "1"
             Else
-                ValueDeList(0).InnerText = "0"
+                ValueList(0).InnerText = "0"
             End If
-            ValueDeList = FileDeString.GetElementsByTagName("AutoDigital")
+            ValueList = SettingsXml.GetElementsByTagName("AutoDigital")
             If HrdAutoDm780.Checked = True Then
-                ValueDeList(0).InnerText = "1"
+                ValueList(0).InnerText = "1"
             Else
-                ValueDeList(0).InnerText = "0"
+                ValueList(0).InnerText = "0"
             End If
-            ValueDeList = FileDeString.GetElementsByTagName("AutoConnect")
+            ValueList = SettingsXml.GetElementsByTagName("AutoConnect")
             If HrdAutoConnect.Checked = True Then
-                ValueDeList(0).InnerText = "1"
+                ValueList(0).InnerText = "1"
             Else
-                ValueDeList(0).InnerText = "0"
+                ValueList(0).InnerText = "0"
             End If
-            ValueDeList = FileDeString.GetElementsByTagName("AutoLogbook")
+            ValueList = SettingsXml.GetElementsByTagName("AutoLogbook")
             If HrdAutoLogbook.Checked = True Then
-                ValueDeList(0).InnerText = "1"
+                ValueList(0).InnerText = "1"
             Else
-                ValueDeList(0).InnerText = "0"
+                ValueList(0).InnerText = "0"
             End If
-            ValueDeList = FileDeString.GetElementsByTagName("AutoSatellite")
+            ValueList = SettingsXml.GetElementsByTagName("AutoSatellite")
             If HrdAutoSatellite.Checked = True Then
-                ValueDeList(0).InnerText = "1"
+                ValueList(0).InnerText = "1"
             Else
-                ValueDeList(0).InnerText = "0"
+                ValueList(0).InnerText = "0"
             End If
-            ValueDeList = FileDeString.GetElementsByTagName("FullScreen")
+            ValueList = SettingsXml.GetElementsByTagName("FullScreen")
             If HrdFullScreen.Checked = True Then
-                ValueDeList(0).InnerText = "1"
+                ValueList(0).InnerText = "1"
             Else
-                ValueDeList(0).InnerText = "0"
+                ValueList(0).InnerText = "0"
             End If
-            FileDeString.Save(HrdApplicationData & "HRDConnectSettings.xml")
-            FileDeString = Nothing
+            SettingsXml.Save(HrdApplicationData & "HRDConnectSettings.xml")
+            SettingsXml = Nothing
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
@@ -267,31 +267,31 @@ Public Class Form1
         ' <FavPreset3>CI-V @ 38400, PTT @ 4800</FavPreset3>
         '</HrdConnectSettings>
         Try
-            Dim FileDeString As New XmlDocument
+            Dim SettingsXml As New XmlDocument
             Dim ValueList As XmlNodeList
-            Dim StrVariable As String
-            Dim ArrayStr() As String
-            FileDeString.Load(HrdApplicationData & "HRDConnectSettings.xml")
-            ValueList = FileDeString.GetElementsByTagName("AutoRotator")
+            Dim PresetText As String
+            Dim PresetFields() As String
+            SettingsXml.Load(HrdApplicationData & "HRDConnectSettings.xml")
+            ValueList = SettingsXml.GetElementsByTagName("AutoRotator")
             ' The text "1" or "0" is converted implicitly to Boolean; an empty or non-numeric
             ' value throws, and a missing tag gives a null node, both landing in the Catch.
             RunRotator = ValueList(0).InnerText
-            ValueList = FileDeString.GetElementsByTagName("AutoDigital")
+            ValueList = SettingsXml.GetElementsByTagName("AutoDigital")
             RunDm780 = ValueList(0).InnerText
-            ValueList = FileDeString.GetElementsByTagName("AutoConnect")
+            ValueList = SettingsXml.GetElementsByTagName("AutoConnect")
             RunConnect = ValueList(0).InnerText
-            ValueList = FileDeString.GetElementsByTagName("AutoLogbook")
+            ValueList = SettingsXml.GetElementsByTagName("AutoLogbook")
             RunLogbook = ValueList(0).InnerText
-            ValueList = FileDeString.GetElementsByTagName("AutoSatellite")
+            ValueList = SettingsXml.GetElementsByTagName("AutoSatellite")
             RunSatellite = ValueList(0).InnerText
-            ValueList = FileDeString.GetElementsByTagName("Preset")
-            StrVariable = ValueList(0).InnerText
+            ValueList = SettingsXml.GetElementsByTagName("Preset")
+            PresetText = ValueList(0).InnerText
             ' "FT-950,COM1,9600" gives RigPreset "FT-950", PortPreset "COM1", SpeedPreset "9600";
             ' fewer than three fields throws and the checkboxes below keep their current state.
-            ArrayStr = Split(StrVariable, ",")
-            RigPreset = ArrayStr(0)
-            PortPreset = ArrayStr(1)
-            SpeedPreset = ArrayStr(2)
+            PresetFields = Split(PresetText, ",")
+            RigPreset = PresetFields(0)
+            PortPreset = PresetFields(1)
+            SpeedPreset = PresetFields(2)
             ' Warns only when the rig is none of the three names; the values are still used.
             If (Not (RigPreset = "FT-950")) And (Not (RigPreset = "FT-2000")) And (Not (RigPreset = "FTDX-9000")) Then
                 MsgBox("Preset rig is not an FT-950/2000/9000", MsgBoxStyle.Exclamation, "Warning")
@@ -302,7 +302,7 @@ Public Class Form1
             HrdAutoLogbook.Checked = RunLogbook
             HrdAutoRotator.Checked = RunRotator
             HrdAutoSatellite.Checked = RunSatellite
-            FileDeString = Nothing
+            SettingsXml = Nothing
         Catch ex As Exception
             MsgBox(ex.ToString)
         End Try
@@ -315,12 +315,12 @@ Public Class Form1
     End Sub
 
     Private Sub Form1_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
-        Dim z1 As Integer
+        Dim PortIndex As Integer
         RigPreset = ""
         PortPreset = ""
         SpeedPreset = ""
-        For z1 = 0 To My.Computer.Ports.SerialPortNames.Count - 1
-            ComPortListBox.Items.Add(My.Computer.Ports.SerialPortNames.Item(z1))
+        For PortIndex = 0 To My.Computer.Ports.SerialPortNames.Count - 1
+            ComPortListBox.Items.Add(My.Computer.Ports.SerialPortNames.Item(PortIndex))
         Next
 
         Call ReadReg()
